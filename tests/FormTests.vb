@@ -15,10 +15,15 @@ Public Class FormTests
         Return CType(f.Controls(name), Angulum.Angulum)
     End Function
 
+    ' The first needle of a gauge's first scale, the one each form drives.
+    Private Shared Function Needle(ByVal f As Form, ByVal name As String) As Needle
+        Return Gauge(f, name).Scales(0).Needles(0)
+    End Function
+
     ' Picks a mode from 001's Control list and returns the needle it drives.
     Private Shared Function Choose(ByVal f As Form, ByVal mode As NeedleControlType) As Needle
         CType(f.Controls("ComboBox1"), ComboBox).SelectedIndex = mode
-        Return Gauge(f, "Angulum1").Scales(0).Needles(0)
+        Return Needle(f, "Angulum1")
     End Function
 
     ' Raises a mouse event at an offset from the gauge's centre.
@@ -38,13 +43,13 @@ Public Class FormTests
     <Fact()> Public Sub NeedleControlStartsUnderMouseControl()
         Using f = Start(GetType(NeedleControl.Form1))
             Assert.Equal("Mouse", f.Controls("ComboBox1").Text)
-            Assert.Equal(NeedleControlType.Mouse, Gauge(f, "Angulum1").Scales(0).Needles(0).Control)
+            Assert.Equal(NeedleControlType.Mouse, Needle(f, "Angulum1").Control)
         End Using
     End Sub
 
     <Fact()> Public Sub SynchronizedNeedlesStartsWithTheSecondNeedleSynchronized()
         Using f = Start(GetType(Synchronized_Needles.Form1))
-            Assert.Equal(NeedleControlType.Synchronized, Gauge(f, "Angulum2").Scales(0).Needles(0).Control)
+            Assert.Equal(NeedleControlType.Synchronized, Needle(f, "Angulum2").Control)
         End Using
     End Sub
 
@@ -100,17 +105,17 @@ Public Class FormTests
 
     <Fact()> Public Sub SecondGaugeFollowsTheKnobAtTheSameFractionOfItsScale()
         Using f = Start(GetType(Synchronized_Needles.Form1))
-            Dim knob = Gauge(f, "Angulum1").Scales(0).Needles(0)
+            Dim knob = Needle(f, "Angulum1")
             Mouse(Gauge(f, "Angulum1"), "OnMouseDown", MouseButtons.Left, 50, 0)
             Assert.Equal(83, knob.Value, 0)
-            Assert.Equal(knob.Value / 10, Gauge(f, "Angulum2").Scales(0).Needles(0).Value, 3)
+            Assert.Equal(knob.Value / 10, Needle(f, "Angulum2").Value, 3)
         End Using
     End Sub
 
     ' False takes the leader's value as it is; a needle taken off Synchronized stops following.
     <Fact()> Public Sub SynchronizeWithFalseTakesTheValueAndOnlySynchronizedNeedlesFollow()
         Using f = Start(GetType(Synchronized_Needles.Form1))
-            Dim leader = Gauge(f, "Angulum1").Scales(0).Needles(0), follower = Gauge(f, "Angulum2").Scales(0).Needles(0)
+            Dim leader = Needle(f, "Angulum1"), follower = Needle(f, "Angulum2")
             follower.SynchronizeWith(leader, False)
             leader.Value = 40
             Assert.Equal(40, follower.Value)
@@ -125,11 +130,11 @@ Public Class FormTests
         Using f = Start(GetType(Synchronized_Needles.Form1)), clock = Start(GetType(NeedleControl.Form1))
             Dim knob = Gauge(f, "Angulum1")
             Mouse(knob, "OnMouseDown", MouseButtons.Left, 10, 50)
-            Assert.Equal(100, knob.Scales(0).Needles(0).Value)
+            Assert.Equal(100, Needle(f, "Angulum1").Value)
             Mouse(knob, "OnMouseMove", MouseButtons.Left, -10, 50)
-            Assert.Equal(0, knob.Scales(0).Needles(0).Value)
+            Assert.Equal(0, Needle(f, "Angulum1").Value)
             Mouse(Gauge(clock, "Angulum1"), "OnMouseDown", MouseButtons.Left, -10, -90)
-            Assert.InRange(Gauge(clock, "Angulum1").Scales(0).Needles(0).Value, 58, 60)
+            Assert.InRange(Needle(clock, "Angulum1").Value, 58, 60)
         End Using
     End Sub
 End Class
